@@ -3,9 +3,9 @@ Imports System.Windows.Forms.SystemInformation
 
 Public Class settingsWindow
     ''' <summary>
-    ''' Opened writable because Apply sets or deletes the value.
+    ''' Opened writable because Apply sets or deletes the value, and made when it doesn't exist yet.
     ''' </summary>
-    Dim autorunKey As Microsoft.Win32.RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+    Dim autorunKey As Microsoft.Win32.RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
     Dim Configs As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\Twittyzen"
     Dim appConfig As String = Configs + "\config.xml"
 
