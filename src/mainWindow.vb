@@ -177,15 +177,20 @@ Public Class mainWindow
         manipulateConfig()
         Me.Close()
 
+        ' Mono's NotifyIcon is not disposed with the form's components, and one left to its
+        ' finalizer stops the process from ending.
+        trayIcon.Dispose()
         Application.Exit()
     End Sub
 
     ''' <summary>
-    ''' Every close request is cancelled and turned into hiding to the tray. Login data is saved or
-    ''' deleted on each attempt, so this runs on every hide by close.
+    ''' A close from the application's exit (tray Close) goes through; every other close request is
+    ''' cancelled and turned into hiding to the tray. Login data is saved or deleted on each attempt,
+    ''' so this runs on every hide by close.
     ''' </summary>
     Private Sub mainWindow_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         manipulateConfig()
+        If e.CloseReason = CloseReason.ApplicationExitCall Then Exit Sub
         closeToTray()
         e.Cancel = True
     End Sub
