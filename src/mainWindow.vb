@@ -59,11 +59,11 @@ Public Class mainWindow
 
                 mainCfg = tempConfig
 
-                ' Close goes through mainWindow_FormClosing, which cancels it and hides the window
-                ' instead of disposing it.
+                ' Close, run once the window is first shown, goes through mainWindow_FormClosing,
+                ' which cancels it and hides the window instead of disposing it.
                 If mainCfg.startMinimized Then
                     'Hide main window and show tray icon only
-                    Me.Close()
+                    AddHandler Me.Shown, AddressOf Me.Close
                 End If
 
                 reader.Close()
