@@ -184,13 +184,13 @@ Public Class mainWindow
     End Sub
 
     ''' <summary>
-    ''' A close from the application's exit (tray Close) goes through; every other close request is
-    ''' cancelled and turned into hiding to the tray. Login data is saved or deleted on each attempt,
-    ''' so this runs on every hide by close.
+    ''' A close from the application's exit (tray Close) or from Windows shutting down or logging off
+    ''' goes through; every other close request is cancelled and turned into hiding to the tray. Login
+    ''' data is saved or deleted on each attempt, so this runs on every hide by close.
     ''' </summary>
     Private Sub mainWindow_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         manipulateConfig()
-        If e.CloseReason = CloseReason.ApplicationExitCall Then Exit Sub
+        If e.CloseReason = CloseReason.ApplicationExitCall Or e.CloseReason = CloseReason.WindowsShutDown Then Exit Sub
         closeToTray()
         e.Cancel = True
     End Sub
