@@ -120,16 +120,16 @@ Public Class mainWindow
 
     Private Sub txtBoxTweetContent_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBoxTweetContent.TextChanged
         charNum = txtBoxTweetContent.TextLength
-        ' Setting Text below fires this handler again with 139 characters, and that inner call
-        ' updates the label. Pasting 150 characters leaves 139 kept and "1 characters left". A
-        ' message is never kept at 140 or more.
-        If charNum = 140 Or charNum > 140 Then
+        ' Setting Text below fires this handler again with 140 characters, and that inner call
+        ' updates the label. Pasting 150 characters leaves 140 kept and "0 characters left". A
+        ' message is never kept longer than 140.
+        If charNum > 140 Then
             MessageBox.Show("Tweet cannot be longer than 140 characters", _
                             "Too long, mate...", _
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Warning, _
                             MessageBoxDefaultButton.Button1)
-            txtBoxTweetContent.Text = txtBoxTweetContent.Text.Substring(0, 139)
+            txtBoxTweetContent.Text = txtBoxTweetContent.Text.Substring(0, 140)
         End If
         charsLeft = 140 - charNum
         lblChars.Text = "There are " & charsLeft & " characters left"

@@ -10,7 +10,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub Counter_counts_and_cuts_a_long_paste_to_139()
+    Public Sub Counter_counts_and_cuts_a_long_paste_to_140()
         MainWindow().Show()
         MainWindow().txtBoxTweetContent.Text = "hello"
         Assert.Equal("There are 135 characters left", MainWindow().lblChars.Text)
@@ -19,8 +19,8 @@ Public Class MainWindowTests
             MainWindow().txtBoxTweetContent.Text = New String("a"c, 150)
             Assert.Equal({"Tweet cannot be longer than 140 characters"}, dialogs.Messages)
         End Using
-        Assert.Equal(139, MainWindow().txtBoxTweetContent.TextLength)
-        Assert.Equal("There are 1 characters left", MainWindow().lblChars.Text)
+        Assert.Equal(140, MainWindow().txtBoxTweetContent.TextLength)
+        Assert.Equal("There are 0 characters left", MainWindow().lblChars.Text)
     End Sub
 
     <Fact>
