@@ -37,36 +37,40 @@ Public Class mainWindow
             If File.Exists(usrConfig) Then
                 'User data file exists, so read it in XML
                 Dim reader As StreamReader = New StreamReader(usrConfig)
-                Dim cfgSerializer As XmlSerializer = New XmlSerializer(GetType(lgnData))
-                Dim lData As lgnData = CType(cfgSerializer.Deserialize(reader), lgnData)
+                Try
+                    Dim cfgSerializer As XmlSerializer = New XmlSerializer(GetType(lgnData))
+                    Dim lData As lgnData = CType(cfgSerializer.Deserialize(reader), lgnData)
 
-                'So now we have user and pass in lData.user and lData.pass; just copy them to their textboxes
-                Me.txtBoxUser.Text = lData.user
-                ' The stored password is protected, so it must pass through unprotectPass before
-                ' it reaches the textbox.
-                Me.txtBoxPass.Text = unprotectPass(lData.pass)
-                Me.checkBoxRememberData.Checked = True
-
-                reader.Close()
+                    'So now we have user and pass in lData.user and lData.pass; just copy them to their textboxes
+                    Me.txtBoxUser.Text = lData.user
+                    ' The stored password is protected, so it must pass through unprotectPass before
+                    ' it reaches the textbox.
+                    Me.txtBoxPass.Text = unprotectPass(lData.pass)
+                    Me.checkBoxRememberData.Checked = True
+                Finally
+                    reader.Close()
+                End Try
             End If
 
             If File.Exists(Configs + "\config.xml") Then
                 'If this config file exists, check whether to start app minimized
                 Dim mainCfg As New settingsWindow.appConfiguration
                 Dim reader As StreamReader = New StreamReader(Configs + "\config.xml")
-                Dim cfgSerializer As XmlSerializer = New XmlSerializer(GetType(settingsWindow.appConfiguration))
-                Dim tempConfig As settingsWindow.appConfiguration = CType(cfgSerializer.Deserialize(reader), settingsWindow.appConfiguration)
+                Try
+                    Dim cfgSerializer As XmlSerializer = New XmlSerializer(GetType(settingsWindow.appConfiguration))
+                    Dim tempConfig As settingsWindow.appConfiguration = CType(cfgSerializer.Deserialize(reader), settingsWindow.appConfiguration)
 
-                mainCfg = tempConfig
+                    mainCfg = tempConfig
 
-                ' Close, run once the window is first shown, goes through mainWindow_FormClosing,
-                ' which cancels it and hides the window instead of disposing it.
-                If mainCfg.startMinimized Then
-                    'Hide main window and show tray icon only
-                    AddHandler Me.Shown, AddressOf Me.Close
-                End If
-
-                reader.Close()
+                    ' Close, run once the window is first shown, goes through mainWindow_FormClosing,
+                    ' which cancels it and hides the window instead of disposing it.
+                    If mainCfg.startMinimized Then
+                        'Hide main window and show tray icon only
+                        AddHandler Me.Shown, AddressOf Me.Close
+                    End If
+                Finally
+                    reader.Close()
+                End Try
             End If
         End If
 

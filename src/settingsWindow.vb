@@ -14,10 +14,13 @@ Public Class settingsWindow
         If IO.File.Exists(appConfig) Then
 
             Dim file As System.IO.StreamReader = New System.IO.StreamReader(appConfig)
-            Dim xml As New Xml.Serialization.XmlSerializer(GetType(appConfiguration))
-            Dim config As appConfiguration = CType(xml.Deserialize(file), appConfiguration)
-            checkBoxMinimized.Checked = config.startMinimized
-            file.Close()
+            Try
+                Dim xml As New Xml.Serialization.XmlSerializer(GetType(appConfiguration))
+                Dim config As appConfiguration = CType(xml.Deserialize(file), appConfiguration)
+                checkBoxMinimized.Checked = config.startMinimized
+            Finally
+                file.Close()
+            End Try
 
         End If
 
