@@ -1,7 +1,7 @@
 ' Stand-in for the Twitter service, which can't be reached from here. It listens on loopback at the
 ' address in TWITTER_URL (by default http://127.0.0.1:8089/) and knows the accounts given on its
 ' command line as user:password. A status update from a known account with the right password is
-' kept and printed as "user: text"; any other login is refused with 401.
+' printed as "user: text"; any other login is refused with 401.
 Imports System.Collections.Generic
 Imports System.IO
 Imports System.Net
@@ -10,7 +10,6 @@ Imports System.Web
 
 Module Program
     ReadOnly accounts As New Dictionary(Of String, String)
-    ReadOnly statuses As New List(Of String)
 
     Sub Main(ByVal args As String())
         For Each account As String In args
@@ -39,7 +38,6 @@ Module Program
             Else
                 Dim body As String = New StreamReader(context.Request.InputStream).ReadToEnd()
                 Dim text As String = HttpUtility.ParseQueryString(body)("status")
-                statuses.Add(user & ": " & text)
                 Console.WriteLine(user & ": " & text)
             End If
             Dim bytes As Byte() = Encoding.UTF8.GetBytes(answer)
