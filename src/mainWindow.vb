@@ -54,13 +54,10 @@ Public Class mainWindow
 
             If File.Exists(Configs + "\config.xml") Then
                 'If this config file exists, check whether to start app minimized
-                Dim mainCfg As New settingsWindow.appConfiguration
                 Dim reader As StreamReader = New StreamReader(Configs + "\config.xml")
                 Try
                     Dim cfgSerializer As XmlSerializer = New XmlSerializer(GetType(settingsWindow.appConfiguration))
-                    Dim tempConfig As settingsWindow.appConfiguration = CType(cfgSerializer.Deserialize(reader), settingsWindow.appConfiguration)
-
-                    mainCfg = tempConfig
+                    Dim mainCfg As settingsWindow.appConfiguration = CType(cfgSerializer.Deserialize(reader), settingsWindow.appConfiguration)
 
                     ' Close, run once the window is first shown, goes through mainWindow_FormClosing,
                     ' which cancels it and hides the window instead of disposing it.
