@@ -263,13 +263,13 @@ Public Class mainWindow
     End Function
 
     ' Needed for QuickTweet()
-    Public Function getUser()
+    Public Function getUser() As String
         ' Reads the current textbox, not the values stored by the last post.
         user = txtBoxUser.Text
         Return user
     End Function
 
-    Public Function getPass()
+    Public Function getPass() As String
         pass = txtBoxPass.Text
         Return pass
     End Function

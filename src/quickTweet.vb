@@ -18,7 +18,7 @@ Public Class quickTweet
     End Sub
 
     Private Sub btnQuickSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuickSend.Click
-        Dim t As New Twitter(CStr(mwInst.getUser()), CStr(mwInst.getPass()))
+        Dim t As New Twitter(mwInst.getUser(), mwInst.getPass())
 
         msgContent = txtBoxQuick.Text
         ' Empty text is rejected before the login is read, so no request is sent.
@@ -27,8 +27,8 @@ Public Class quickTweet
             Exit Sub
         End If
 
-        user = CStr(mwInst.getUser())
-        pass = CStr(mwInst.getPass())
+        user = mwInst.getUser()
+        pass = mwInst.getPass()
 
         If user = "" Or pass = "" Then
             MessageBox.Show("Put your login and password in the main window first!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
